@@ -1,0 +1,4 @@
+Friend Class clsContador
+	Public Etiqueta As String
+	Public Contador As Integer
+End Class

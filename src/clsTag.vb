@@ -1,0 +1,4 @@
+Friend Class clsTag
+	Public Etiqueta As String
+	Public Contenido As String
+End Class
