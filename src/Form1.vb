@@ -38,7 +38,7 @@ Friend Class Form1
 		txtPorcentaje.Text = "Paso 1 de 2: Calculando "
 		Do Until EOF(1)
 			cont = cont + 1
-			INPUT(1, linea_mem)
+			linea_mem = LineInput(1)
             If cont Mod 300000 = 0 Then
                 txtPorcentaje.Text = txtPorcentaje.Text & "."
                 Application.DoEvents()
