@@ -5,16 +5,12 @@ Friend Class Form1
 	
 	
     Private Sub btnCambiarOrigen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCambiarOrigen.Click
-        ' The dialog result is not checked. On cancel, the box gets the dialog's previous
-        ' FileName, initially "*.xml".
-        cdArchivosOpen.ShowDialog()
-        txtOrigen.Text = cdArchivosOpen.FileName
+        If cdArchivosOpen.ShowDialog() = DialogResult.OK Then txtOrigen.Text = cdArchivosOpen.FileName
 	End Sub
 	
 	
     Private Sub btnCambiarDestino_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCambiarDestino.Click
-        cdArchivosOpen.ShowDialog()
-        txtDestino.Text = cdArchivosOpen.FileName
+        If cdArchivosOpen.ShowDialog() = DialogResult.OK Then txtDestino.Text = cdArchivosOpen.FileName
 	End Sub
 	
 	
@@ -22,6 +18,9 @@ Friend Class Form1
 		
 		Dim linea_mem As String
 		Dim texto As String
+		Dim pendiente As String
+		Dim patron As String
+		Dim veces As Integer
 		
 		Dim colAlerta As New Collection
 		On Error GoTo manejoErrores
@@ -61,11 +60,15 @@ Friend Class Form1
 		Do Until EOF(1)
 			cont = cont + 1
             linea_mem = LineInput(1)
-            etiqueta = etiquetaPersonal(linea_mem)
-            If Not etiqueta Is Nothing Then
-            ' The whole line is rebuilt from the tag alone, so indentation and any other text on
-            ' that line are not carried over.
-            linea_mem = "<" & etiqueta.Etiqueta & ">" & etiqueta.Contenido & "</" & etiqueta.Etiqueta & ">"
+            ' Each listed element is replaced where it stands (up to its closing tag, or to the end
+            ' of the line), and the rest of the line is kept. pendiente is what is left to search.
+            pendiente = linea_mem
+            etiqueta = etiquetaPersonal(pendiente)
+            Do While Not etiqueta Is Nothing
+            patron = "<" & etiqueta.Etiqueta & ">.*?(</" & etiqueta.Etiqueta & ">|$)"
+            veces = Regex.Matches(pendiente, patron).Count
+            linea_mem = Regex.Replace(linea_mem, patron, "<" & etiqueta.Etiqueta & ">" & etiqueta.Contenido & "</" & etiqueta.Etiqueta & ">")
+            pendiente = Regex.Replace(pendiente, patron, "")
 				
 			Dim objeto As clsContador
 			On Error Resume Next
@@ -75,15 +78,16 @@ Friend Class Form1
 			If Err.Number = 5 Then
 				objeto = New clsContador
 				objeto.Etiqueta = etiqueta.Etiqueta
-				objeto.Contador = 1
+				objeto.Contador = veces
 				colAlerta.Add(objeto, objeto.Etiqueta)
 			Else
-				objeto.Contador = objeto.Contador + 1
+				objeto.Contador = objeto.Contador + veces
 			End If
 			' Restores the handler switched off above, so later failures reach manejoErrores
 			' again.
 			On Error GoTo manejoErrores
-			End If
+            etiqueta = etiquetaPersonal(pendiente)
+			Loop
                 PrintLine(2, linea_mem)
                 If cont Mod 1000 = 0 Then
                     ' Int truncates, e.g. 3000 of 12000 lines shows 25 %.
@@ -110,6 +114,7 @@ Friend Class Form1
 		
 		Exit Sub
 manejoErrores: 
+		FileClose(1, 2)
 		txtLog.Text = txtLog.Text & "ERROR ******************" & vbNewLine & "Código de Error: " & Err.Number & vbNewLine & "Línea: " & Err.Number & vbNewLine & "Descripción: " & Err.Description & vbNewLine
 	End Sub
 	

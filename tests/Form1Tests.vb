@@ -6,14 +6,14 @@ Public Class Form1Tests
 		Return form
 	End Function
 
-	' Clicks the button; a timer closes each modal box (MsgBox, file dialog) that the click opens.
+	' Clicks the button; a timer accepts (OK) each modal box (MsgBox, file dialog) that the click opens.
 	' Returns how many boxes were closed.
 	Private Function ClickClosingBoxes(ByVal form As Form1, ByVal button As Button) As Integer
 		Dim closed As Integer = 0
 		Dim timer As New Timer With {.Interval = 200}
 		AddHandler timer.Tick, Sub()
 			For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-				If open IsNot form Then open.Close() : closed += 1 : timer.Stop()
+				If open IsNot form Then open.AcceptButton.PerformClick() : closed += 1 : timer.Stop()
 			Next
 		End Sub
 		timer.Start()
@@ -48,7 +48,7 @@ Public Class Form1Tests
 			"<NOM>Juan</NOM>",
 			"    <APE1>Perez</APE1>",
 			"<NOMCONT>Pedro</NOMCONT>",
-			"<APE1>Garcia</APE1><NOM>Luis</NOM>",
+			"<FICHA><APE1>Garcia</APE1><EDAD>40</EDAD><NOM>Luis</NOM><NOM>Eva</NOM></FICHA>",
 			"<NOM>Ana</NOM>",
 			"<CIUDAD>Madrid, Centro, UE</CIUDAD>",
 			"</DATOS>"})
@@ -56,32 +56,41 @@ Public Class Form1Tests
 			Assert.Equal({
 				"<DATOS>",
 				"<NOM>Nombre</NOM>",
-				"<APE1>Apellido 1</APE1>",
+				"    <APE1>Apellido 1</APE1>",
 				"<NOMCONT>Nombre</NOMCONT>",
-				"<NOM>Nombre</NOM>",
+				"<FICHA><APE1>Apellido 1</APE1><EDAD>40</EDAD><NOM>Nombre</NOM><NOM>Nombre</NOM></FICHA>",
 				"<NOM>Nombre</NOM>",
 				"<CIUDAD>Madrid, Centro, UE</CIUDAD>",
 				"</DATOS>"}, IO.File.ReadAllLines(destino))
-			Assert.Contains(vbNewLine & "Nº DE LÍNEAS TOTALES: 8" & vbNewLine & "NOM: 3" & vbNewLine & "APE1: 1" & vbNewLine & "NOMCONT: 1" & vbNewLine & "HORA DE FIN: ", form.txtLog.Text)
+			Assert.Contains(vbNewLine & "Nº DE LÍNEAS TOTALES: 8" & vbNewLine & "NOM: 4" & vbNewLine & "APE1: 2" & vbNewLine & "NOMCONT: 1" & vbNewLine & "HORA DE FIN: ", form.txtLog.Text)
 			Assert.Equal("0 %", form.txtPorcentaje.Text)
 		End Using
 	End Sub
 
 	<Fact>
-	Public Sub ProcesarWithoutOrigenLogsError()
+	Public Sub ProcesarLogsErrorsAndClosesFiles()
 		Using form = Procesar(IO.Path.Combine(IO.Path.GetTempPath(), "no-existe.xml"), IO.Path.GetTempFileName(), 0)
 			Assert.Contains("ERROR ******************" & vbNewLine & "Código de Error: 53" & vbNewLine, form.txtLog.Text)
 			Assert.Contains("Descripción: ", form.txtLog.Text)
+		End Using
+		' A destination that can't be written: the origin is closed again, so the next run works.
+		Dim origen = IO.Path.GetTempFileName()
+		Using form = Procesar(origen, IO.Path.Combine(origen & ".no-existe", "destino.xml"), 0)
+			Assert.Contains("Código de Error: 76" & vbNewLine, form.txtLog.Text)
+			form.txtDestino.Text = IO.Path.GetTempFileName()
+			Assert.Equal(1, ClickClosingBoxes(form, form.btnProcesar))
+			Assert.DoesNotContain("ERROR", form.txtLog.Text)
 		End Using
 	End Sub
 
 	<Fact>
 	Public Sub CambiarPutsDialogFileNameInItsBox()
 		Using form = NewForm()
-			CambiarFillsBox(form, form.btnCambiarOrigen, form.txtOrigen, "origen.xml")
+			CambiarFillsBox(form, form.btnCambiarOrigen, form.txtOrigen, IO.Path.GetTempFileName())
 			Assert.Equal("", form.txtDestino.Text)
-			CambiarFillsBox(form, form.btnCambiarDestino, form.txtDestino, "destino.xml")
-			Assert.EndsWith("origen.xml", form.txtOrigen.Text)
+			Dim origen = form.txtOrigen.Text
+			CambiarFillsBox(form, form.btnCambiarDestino, form.txtDestino, IO.Path.GetTempFileName())
+			Assert.Equal(origen, form.txtOrigen.Text)
 		End Using
 	End Sub
 
