@@ -97,8 +97,7 @@ Public Class Form1Tests
 	Private Sub CambiarFillsBox(ByVal form As Form1, ByVal button As Button, ByVal box As TextBox, ByVal fileName As String)
 		form.cdArchivosOpen.FileName = fileName
 		Assert.Equal(1, ClickClosingBoxes(form, button))
-		Assert.Equal(form.cdArchivosOpen.FileName, box.Text)
-		Assert.EndsWith(fileName, box.Text)
+		Assert.Equal(fileName, box.Text)
 	End Sub
 
 End Class
