@@ -212,11 +212,11 @@ manejoErrores:
 		eliminarCaracteres = linea
 	End Function
 	
-	Private Sub addEtiqueta(ByRef coleccion As Collection, ByRef tag_Renamed As String, ByRef texto As String)
+	Private Sub addEtiqueta(ByRef coleccion As Collection, ByRef etiqueta As String, ByRef texto As String)
 		Dim objeto As clsTag = New clsTag
 		With objeto
 			.Contenido = texto
-			.Etiqueta = tag_Renamed
+			.Etiqueta = etiqueta
 		End With 
 		' Collection.Add fails on a key that is already present, so each tag name may be
 		' registered only once.
