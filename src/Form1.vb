@@ -17,7 +17,6 @@ Friend Class Form1
     Private Sub btnProcesar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnProcesar.Click
 		
 		Dim linea_mem As String
-		Dim texto As String
 		Dim pendiente As String
 		Dim patron As String
 		Dim veces As Integer
@@ -27,11 +26,9 @@ Friend Class Form1
 		txtLog.Text = "HORA DE INICIO: " & Now & vbNewLine
 		
 		'Conocer número de líneas
-		texto = ""
 		Dim cont As Int32 = 0
 		Dim prevision As Int32
 		Dim etiqueta As clsTag
-		Dim inicio As Date = Now
         FileOpen(1, txtOrigen.Text, OpenMode.Input)
 
 		txtPorcentaje.Text = "Paso 1 de 2: Calculando "
